@@ -1,0 +1,1 @@
+<%@ WebHandler Class="cliente_enderecos" %>
