@@ -12,6 +12,7 @@ PORT=${PORT:-8080} FCGI_PORT=${FCGI_PORT:-9001}
 DB_PORT=$(sed -n 's/.*Port=\([0-9]*\).*/\1/p' src/web.config)
 DB=$(sed -n 's/.*Database=\([^;]*\).*/\1/p' src/web.config)
 PG=$(ls -d /usr/lib/postgresql/*/bin | sort -V | tail -n 1)
+# Mono takes its culture, and so the decimal separator that myTextbox uses, from the locale.
 export MONO_IOMAP=all LC_ALL=C.UTF-8
 
 stop() {
