@@ -47,7 +47,8 @@ Partial Class UserControls_ucContacto
             txtCP.Text = umaMorada.CodigoPostal
             txtCidade.Text = umaMorada.Cidade
             txtPais.SelectedValue = umaMorada.Pais
-            cboEstado.SelectedValue = umaMorada.Estado
+            txtPais_SelectedIndexChanged(Nothing, Nothing)
+            cboEstado.SelectedValue = If(String.IsNullOrEmpty(umaMorada.Estado), Nothing, umaMorada.Estado)
             txtEmail.Text = umaMorada.Email
 
         End Set
@@ -61,7 +62,7 @@ Partial Class UserControls_ucContacto
     Private Sub UserControls_ucContacto_Init(sender As Object, e As EventArgs) Handles Me.Init
 
         If Not Bloqueado Then
-            ScriptManager.RegisterStartupScript(Page, GetType(String), "Javascript", "javascript:$(function() {EnderecoAutoComplete('#" + txtNome.ClientID + "', '#" + txtID.ClientID + "');});", True)
+            ScriptManager.RegisterStartupScript(Page, GetType(String), "Javascript" + ClientID, "javascript:$(function() {EnderecoAutoComplete('#" + txtNome.ClientID + "', '#" + txtID.ClientID + "');});", True)
             AddHandler txtCodigo.TextChanged, AddressOf txtCodigo_TextChanged
         Else
             txtNome.Attributes.Add("placeholder", "")
@@ -199,9 +200,9 @@ Partial Class UserControls_ucContacto
                 txtCP.Text = umaMorada.CodigoPostal
                 txtCidade.Text = umaMorada.Cidade
                 txtPais.SelectedValue = umaMorada.Pais
+                txtPais_SelectedIndexChanged(sender, Nothing)
                 cboEstado.SelectedValue = If(String.IsNullOrEmpty(umaMorada.USA_Estado), Nothing, umaMorada.USA_Estado)
                 txtEmail.Text = umaMorada.Email
-                txtPais_SelectedIndexChanged(sender, Nothing)
             End If
             ' Clearing lets the same id raise TextChanged again later.
             txtID.Text = ""

@@ -55,6 +55,8 @@ Public Class PaginaClienteTests
         Assert.Contains("disabled=", n.Campo("ucMoradaBloqueada_txtMorada1"))
         Assert.DoesNotContain("ucMoradaBloqueada_btnImportar", n.Pagina)
         Assert.Contains(">12.5</span>", n.Pagina)
+        Alterar(n, "txtCodigo", "NY").Enviar("btnCopiar", "Copiar")
+        Assert.Contains("<option selected=""selected"" value=""NY"">", n.Pagina.Substring(n.Pagina.IndexOf("ucMoradaBloqueada_txtPais")))
     End Sub
 
 End Class
