@@ -19,7 +19,7 @@ Partial Class UserControls_myTextbox
             Dim dec As Decimal
 
             If Decimal.TryParse(value, dec) Then
-                txtInteiro.Text = Int(dec)
+                txtInteiro.Text = If(dec < 0, "-", "") & Fix(Math.Abs(dec))
                 txtDecimal.Text = dec.ToString("G").Replace(",", ".")
                 If txtDecimal.Text.IndexOf(".") = -1 Then
                     txtDecimal.Text = ""
