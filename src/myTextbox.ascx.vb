@@ -4,7 +4,6 @@ Partial Class UserControls_myTextbox
     Inherits System.Web.UI.UserControl
 
     Private Function Valor_Decimal(ByVal valor As Integer) As Decimal
-        Dim stringValor = CStr(valor)
         Return CDec(valor)
     End Function
     Public Property Text() As String
