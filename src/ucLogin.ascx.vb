@@ -38,12 +38,12 @@ Partial Class UserControls_ucLogin
                 Dim Termos = BLL.bllUtilizadores.getTermosEAlertaAtivos(Login1.UserName)
 
                 Session("Termos") = IIf(Termos Is Nothing OrElse Termos.Count = 0, Nothing, Termos)
-                Dim listaRecolha = BLL.Recolhas.Lista(CType(Session("User"), clsUtilizadores).Username, Now.Date, Now.Date)
+                Dim listaRecolha = BLL.Recolhas.Lista(user.Username, Now.Date, Now.Date)
 
                 If Not listaRecolha Is Nothing AndAlso listaRecolha.Count > 0 Then
                     Response.Redirect("~/cliente/registo_envios.aspx")
                     Return
-                ElseIf CType(Session("User"), clsUtilizadores).AgendamentoRecolha Then
+                ElseIf user.AgendamentoRecolha Then
                     Response.Redirect("~/cliente/recolhas.aspx?inicial=1")
                     Return
                 Else
