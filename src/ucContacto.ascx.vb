@@ -43,7 +43,7 @@ Partial Class UserControls_ucContacto
             ' The parts are joined with a space and the end is trimmed, so an empty Morada2 leaves
             ' no trailing space. Reading the value back re-splits at 70, which may not match the
             ' stored split.
-            txtMorada1.Text = (umaMorada.Morada1 + " " + umaMorada.Morada2).ToString.TrimEnd
+            txtMorada1.Text = (umaMorada.Morada1 + " " + umaMorada.Morada2).TrimEnd
             txtCP.Text = umaMorada.CodigoPostal
             txtCidade.Text = umaMorada.Cidade
             txtPais.SelectedValue = umaMorada.Pais
@@ -185,24 +185,24 @@ Partial Class UserControls_ucContacto
 
     Protected Sub txtID_TextChanged(sender As Object, e As EventArgs) Handles txtID.TextChanged
         If txtID.Text IsNot Nothing AndAlso txtID.Text <> "" Then
-            Dim umaMorada As clsEnderecos
+            Dim umEndereco As clsEnderecos
             Dim username As String
             username = CType(Session("User"), clsUtilizadores).Username
 
             ' txtID must hold a GUID text, or this constructor throws.
             Dim id As New Guid(txtID.Text)
-            umaMorada = BLL.bllEnderecos.Ficha(username, id)
-            If umaMorada IsNot Nothing Then
-                txtNome.Text = umaMorada.Nome
-                txtContacto.Text = umaMorada.Contacto
-                txtTelefone.Text = umaMorada.Telefone
-                txtMorada1.Text = (umaMorada.Morada1 + " " + umaMorada.Morada2).ToString.TrimEnd
-                txtCP.Text = umaMorada.CodigoPostal
-                txtCidade.Text = umaMorada.Cidade
-                txtPais.SelectedValue = umaMorada.Pais
+            umEndereco = BLL.bllEnderecos.Ficha(username, id)
+            If umEndereco IsNot Nothing Then
+                txtNome.Text = umEndereco.Nome
+                txtContacto.Text = umEndereco.Contacto
+                txtTelefone.Text = umEndereco.Telefone
+                txtMorada1.Text = (umEndereco.Morada1 + " " + umEndereco.Morada2).TrimEnd
+                txtCP.Text = umEndereco.CodigoPostal
+                txtCidade.Text = umEndereco.Cidade
+                txtPais.SelectedValue = umEndereco.Pais
                 txtPais_SelectedIndexChanged(sender, Nothing)
-                cboEstado.SelectedValue = If(String.IsNullOrEmpty(umaMorada.USA_Estado), Nothing, umaMorada.USA_Estado)
-                txtEmail.Text = umaMorada.Email
+                cboEstado.SelectedValue = If(String.IsNullOrEmpty(umEndereco.USA_Estado), Nothing, umEndereco.USA_Estado)
+                txtEmail.Text = umEndereco.Email
             End If
             ' Clearing lets the same id raise TextChanged again later.
             txtID.Text = ""
